@@ -147,6 +147,12 @@ Partial Public Class Form1
         ListView1.Items.Add(itmq)
     End Sub
 
+    Private Sub FileSystemWatcherProcess_Event(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcherProcess.Changed, FileSystemWatcherProcess.Created, FileSystemWatcherProcess.Deleted, FileSystemWatcherProcess.Renamed
+        Dim itmq As ListViewItem = New ListViewItem(New String() {"File " & e.ChangeType.ToString, e.FullPath, My.Computer.Clock.GmtTime})
+        itmq.Name = "itmq"
+        ListView2.Items.Add(itmq)
+    End Sub
+
     ''' <summary>
     ''' Writes each ListView1 row as one line, with its columns joined by tabs in column order, e.g.
     ''' "File Deleted", a path and a time become three tab-separated fields.
@@ -367,7 +373,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button33.Click
         Try
             Process.Start("migwiz")
         Catch ex As Exception
@@ -376,7 +382,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button34.Click
         Try
             Process.Start("MRT")
         Catch ex As Exception
@@ -385,7 +391,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button35.Click
         Try
             Process.Start("msconfig")
         Catch ex As Exception
@@ -394,7 +400,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button36.Click
         Try
             Process.Start("msdt")
         Catch ex As Exception
@@ -403,13 +409,56 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button37.Click
         Try
             Process.Start("msinfo32")
         Catch ex As Exception
             MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
         End Try
 
+    End Sub
+
+    Private Sub Button64_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button64.Click
+        ListView1.Items.Clear()
+    End Sub
+
+    Private Sub Button63_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button63.Click
+        RichTextBox3.Text = "Computer Name: " & MachineName & vbNewLine & "User Name: " & UserName & vbNewLine & _
+            "Operating System: " & OSVersion.ToString & vbNewLine & "Processors: " & ProcessorCount
+    End Sub
+
+    Private Sub Button66_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button66.Click
+        RichTextBox4.Clear()
+        Dim Run As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+        If Run Is Nothing Then Exit Sub
+        For Each ValueName As String In Run.GetValueNames()
+            RichTextBox4.AppendText(ValueName & " = " & Run.GetValue(ValueName) & vbNewLine)
+        Next
+        Run.Close()
+    End Sub
+
+    Private Sub Button68_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button68.Click
+        Dim Run As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+        If CheckBox1.Checked Then
+            Run.SetValue("System Security Expert", Application.ExecutablePath)
+            RichTextBox5.AppendText("System Security Expert Will Start With Windows" & vbNewLine)
+        Else
+            Run.DeleteValue("System Security Expert", False)
+            RichTextBox5.AppendText("System Security Expert Will Not Start With Windows" & vbNewLine)
+        End If
+        Run.Close()
+    End Sub
+
+    Private Sub Button65_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button65.Click
+        RichTextBox3.Clear()
+    End Sub
+
+    Private Sub Button67_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button67.Click
+        RichTextBox4.Clear()
+    End Sub
+
+    Private Sub Button69_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button69.Click
+        RichTextBox5.Clear()
     End Sub
 
 End Class
