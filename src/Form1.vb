@@ -129,9 +129,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub FileSystemWatcher1_Error(ByVal sender As Object, ByVal e As System.IO.ErrorEventArgs) Handles FileSystemWatcherDisk.Error
-        ' The second column holds text from the error arguments here, not a file path, so saved
-        ' logs mix paths and error text in that column.
-        Dim itmq As ListViewItem = New ListViewItem(New String() {"File Error", e.ToString, My.Computer.Clock.GmtTime})
+        ' The second column holds the error's message here, not a file path, so saved logs mix
+        ' paths and error text in that column.
+        Dim itmq As ListViewItem = New ListViewItem(New String() {"File Error", e.GetException.Message, My.Computer.Clock.GmtTime})
         itmq.Name = "itmq"
         itmq.ForeColor = Color.Red
         ListView1.Items.Add(itmq)
@@ -162,11 +162,11 @@ Partial Public Class Form1
         Dim Save As New SaveFileDialog()
         Save.Filter = "Text Files |*.txt|All Files |*.*"
         Save.Title = "Save LogFile"
-        ' The dialog result is not checked; if the user cancels, OpenFile throws and the empty
-        ' Catch ends the save with nothing written and no message.
+        ' The dialog result is not checked; if the user cancels, OpenFile throws and, with no file
+        ' name chosen, the Catch ends the save with nothing written and no message.
         Save.ShowDialog(Me)
 
-        Dim sw As StreamWriter
+        Dim sw As StreamWriter = Nothing
         Try
             sw = New StreamWriter(Save.OpenFile())
             For Each item As ListViewItem In ListView1.Items
@@ -180,6 +180,9 @@ Partial Public Class Form1
             sw.Flush()
 
         Catch ex As Exception
+            If Save.FileName <> "" Then MsgBox(ex.Message, 48)
+        Finally
+            If sw IsNot Nothing Then sw.Close()
         End Try
     End Sub
 

@@ -83,6 +83,8 @@ Public Class Form1Tests
         ClickWithDialog(Form.Button13, Sub(dialog) Answer(dialog, Saved, dialog.AcceptButton))
         Dim Row As ListViewItem = Form.ListView1.Items(0)
         Assert.Equal({Row.Text & vbTab & Row.SubItems(1).Text & vbTab & Row.SubItems(2).Text}, File.ReadAllLines(Saved))
+        ' The log file is closed once saved: nothing else holds it open.
+        File.Open(Saved, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
         File.Delete(Saved)
         ClickWithDialog(Form.Button13, Sub(dialog) Answer(dialog, Saved, dialog.CancelButton))
         Assert.False(File.Exists(Saved))
