@@ -93,7 +93,7 @@ Partial Public Class Form1
     ''' ListView1 is updated directly from this watcher event, so the handler must run on the thread
     ''' that owns the form's controls.
     ''' </summary>
-    Private Sub FileSystemWatcher1_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcherDisk.Changed
+    Private Sub FileSystemWatcherDisk_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcherDisk.Changed
         ' GmtTime is UTC, not local time, and the Date is turned into text by an implicit
         ' conversion, so its format follows the current culture.
         Dim itmq As ListViewItem = New ListViewItem(New String() {"File Changed", e.FullPath, My.Computer.Clock.GmtTime})
@@ -104,7 +104,7 @@ Partial Public Class Form1
         ListView1.Items.Add(itmq)
     End Sub
 
-    Private Sub FileSystemWatcher1_Created(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcherDisk.Created
+    Private Sub FileSystemWatcherDisk_Created(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcherDisk.Created
         Dim itmq As ListViewItem = New ListViewItem(New String() {"File Created", e.FullPath, My.Computer.Clock.GmtTime})
         itmq.Name = "itmq"
         itmq.ForeColor = Color.Green
@@ -115,7 +115,7 @@ Partial Public Class Form1
     ''' Deletions are the only file change that also raises a tray alert; changes, creations and
     ''' renames are only listed.
     ''' </summary>
-    Private Sub FileSystemWatcher1_Deleted(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcherDisk.Deleted
+    Private Sub FileSystemWatcherDisk_Deleted(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcherDisk.Deleted
         Dim itmq As ListViewItem = New ListViewItem(New String() {"File Deleted", e.FullPath, My.Computer.Clock.GmtTime})
         itmq.Name = "itmq"
         itmq.ForeColor = Color.Red
@@ -128,7 +128,7 @@ Partial Public Class Form1
         NotifyTray.ShowBalloonTip(3000, "System Security Expert", "File Deleted On Your Computer", ToolTipIcon.Error)
     End Sub
 
-    Private Sub FileSystemWatcher1_Error(ByVal sender As Object, ByVal e As System.IO.ErrorEventArgs) Handles FileSystemWatcherDisk.Error
+    Private Sub FileSystemWatcherDisk_Error(ByVal sender As Object, ByVal e As System.IO.ErrorEventArgs) Handles FileSystemWatcherDisk.Error
         ' The second column holds the error's message here, not a file path, so saved logs mix
         ' paths and error text in that column.
         Dim itmq As ListViewItem = New ListViewItem(New String() {"File Error", e.GetException.Message, My.Computer.Clock.GmtTime})
@@ -139,7 +139,7 @@ Partial Public Class Form1
         NotifyTray.ShowBalloonTip(3000, "System Security Expert", "File Error Happend On Your Computer", ToolTipIcon.Error)
     End Sub
 
-    Private Sub FileSystemWatcher1_Renamed(ByVal sender As Object, ByVal e As System.IO.RenamedEventArgs) Handles FileSystemWatcherDisk.Renamed
+    Private Sub FileSystemWatcherDisk_Renamed(ByVal sender As Object, ByVal e As System.IO.RenamedEventArgs) Handles FileSystemWatcherDisk.Renamed
         ' FullPath is the name after the rename; the old name is not logged.
         Dim itmq As ListViewItem = New ListViewItem(New String() {"File Renamed", e.FullPath, My.Computer.Clock.GmtTime})
         itmq.Name = "itmq"
