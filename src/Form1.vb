@@ -96,19 +96,19 @@ Partial Public Class Form1
     Private Sub FileSystemWatcherDisk_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcherDisk.Changed
         ' GmtTime is UTC, not local time, and the Date is turned into text by an implicit
         ' conversion, so its format follows the current culture.
-        Dim itmq As ListViewItem = New ListViewItem(New String() {"File Changed", e.FullPath, My.Computer.Clock.GmtTime})
+        Dim item As ListViewItem = New ListViewItem(New String() {"File Changed", e.FullPath, My.Computer.Clock.GmtTime})
         ' Every log entry gets this same Name, so the Name cannot be used as a key to find or
         ' remove one entry.
-        itmq.Name = "itmq"
-        itmq.ForeColor = Color.Orange
-        ListView1.Items.Add(itmq)
+        item.Name = "itmq"
+        item.ForeColor = Color.Orange
+        ListView1.Items.Add(item)
     End Sub
 
     Private Sub FileSystemWatcherDisk_Created(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcherDisk.Created
-        Dim itmq As ListViewItem = New ListViewItem(New String() {"File Created", e.FullPath, My.Computer.Clock.GmtTime})
-        itmq.Name = "itmq"
-        itmq.ForeColor = Color.Green
-        ListView1.Items.Add(itmq)
+        Dim item As ListViewItem = New ListViewItem(New String() {"File Created", e.FullPath, My.Computer.Clock.GmtTime})
+        item.Name = "itmq"
+        item.ForeColor = Color.Green
+        ListView1.Items.Add(item)
     End Sub
 
     ''' <summary>
@@ -116,10 +116,10 @@ Partial Public Class Form1
     ''' renames are only listed.
     ''' </summary>
     Private Sub FileSystemWatcherDisk_Deleted(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcherDisk.Deleted
-        Dim itmq As ListViewItem = New ListViewItem(New String() {"File Deleted", e.FullPath, My.Computer.Clock.GmtTime})
-        itmq.Name = "itmq"
-        itmq.ForeColor = Color.Red
-        ListView1.Items.Add(itmq)
+        Dim item As ListViewItem = New ListViewItem(New String() {"File Deleted", e.FullPath, My.Computer.Clock.GmtTime})
+        item.Name = "itmq"
+        item.ForeColor = Color.Red
+        ListView1.Items.Add(item)
         ' The balloon shows only while the tray icon is visible, so the icon is made visible
         ' before ShowBalloonTip is called.
         NotifyTray.Visible = True
@@ -131,26 +131,26 @@ Partial Public Class Form1
     Private Sub FileSystemWatcherDisk_Error(ByVal sender As Object, ByVal e As System.IO.ErrorEventArgs) Handles FileSystemWatcherDisk.Error
         ' The second column holds the error's message here, not a file path, so saved logs mix
         ' paths and error text in that column.
-        Dim itmq As ListViewItem = New ListViewItem(New String() {"File Error", e.GetException.Message, My.Computer.Clock.GmtTime})
-        itmq.Name = "itmq"
-        itmq.ForeColor = Color.Red
-        ListView1.Items.Add(itmq)
+        Dim item As ListViewItem = New ListViewItem(New String() {"File Error", e.GetException.Message, My.Computer.Clock.GmtTime})
+        item.Name = "itmq"
+        item.ForeColor = Color.Red
+        ListView1.Items.Add(item)
         NotifyTray.Visible = True
         NotifyTray.ShowBalloonTip(3000, "System Security Expert", "File Error Happend On Your Computer", ToolTipIcon.Error)
     End Sub
 
     Private Sub FileSystemWatcherDisk_Renamed(ByVal sender As Object, ByVal e As System.IO.RenamedEventArgs) Handles FileSystemWatcherDisk.Renamed
         ' FullPath is the name after the rename; the old name is not logged.
-        Dim itmq As ListViewItem = New ListViewItem(New String() {"File Renamed", e.FullPath, My.Computer.Clock.GmtTime})
-        itmq.Name = "itmq"
-        itmq.ForeColor = Color.Yellow
-        ListView1.Items.Add(itmq)
+        Dim item As ListViewItem = New ListViewItem(New String() {"File Renamed", e.FullPath, My.Computer.Clock.GmtTime})
+        item.Name = "itmq"
+        item.ForeColor = Color.Yellow
+        ListView1.Items.Add(item)
     End Sub
 
     Private Sub FileSystemWatcherProcess_Event(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcherProcess.Changed, FileSystemWatcherProcess.Created, FileSystemWatcherProcess.Deleted, FileSystemWatcherProcess.Renamed
-        Dim itmq As ListViewItem = New ListViewItem(New String() {"File " & e.ChangeType.ToString, e.FullPath, My.Computer.Clock.GmtTime})
-        itmq.Name = "itmq"
-        ListView2.Items.Add(itmq)
+        Dim item As ListViewItem = New ListViewItem(New String() {"File " & e.ChangeType.ToString, e.FullPath, My.Computer.Clock.GmtTime})
+        item.Name = "itmq"
+        ListView2.Items.Add(item)
     End Sub
 
     ''' <summary>
