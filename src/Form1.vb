@@ -58,8 +58,7 @@ Partial Public Class Form1
             ' the user is told e-mail support is unavailable.
             Process.Start("mailto:support@mail.example")
         Catch ex As Exception
-            ' 48 is the value of MsgBoxStyle.Exclamation.
-            MsgBox("Sorry, You Have No E-MailClient Installed So No Support Trough E-Mail Is Possible.", 48)
+            MsgBox("Sorry, You Have No E-MailClient Installed So No Support Trough E-Mail Is Possible.", MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -180,7 +179,7 @@ Partial Public Class Form1
             sw.Flush()
 
         Catch ex As Exception
-            If Save.FileName <> "" Then MsgBox(ex.Message, 48)
+            If Save.FileName <> "" Then MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         Finally
             If sw IsNot Nothing Then sw.Close()
         End Try
@@ -195,7 +194,7 @@ Partial Public Class Form1
         Try
             Process.Start("cleanmgr")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -206,7 +205,7 @@ Partial Public Class Form1
             ' Panel item.
             Process.Start("Firewall.cpl")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -217,7 +216,7 @@ Partial Public Class Form1
             ' message.
             Process.Start("WSCUI.CPL")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -226,7 +225,7 @@ Partial Public Class Form1
         Try
             Process.Start("mobsync")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -236,7 +235,7 @@ Partial Public Class Form1
         Try
             Process.Start("credwiz")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -245,7 +244,7 @@ Partial Public Class Form1
         Try
             Process.Start("fsquirt")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -254,7 +253,7 @@ Partial Public Class Form1
         Try
             Process.Start("DevicePairingWizard")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -263,7 +262,7 @@ Partial Public Class Form1
         Try
             Process.Start("dfrgui")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -272,7 +271,7 @@ Partial Public Class Form1
         Try
             Process.Start("dialer")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -281,7 +280,7 @@ Partial Public Class Form1
         Try
             Process.Start("DisplaySwitch")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -290,7 +289,7 @@ Partial Public Class Form1
         Try
             Process.Start("dpapimig")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -299,7 +298,7 @@ Partial Public Class Form1
         Try
             Process.Start("dxdiag")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -308,7 +307,7 @@ Partial Public Class Form1
         Try
             Process.Start("eventvwr")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -317,7 +316,7 @@ Partial Public Class Form1
         Try
             Process.Start("calc")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -326,7 +325,7 @@ Partial Public Class Form1
         Try
             Process.Start("iexpress")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -335,7 +334,7 @@ Partial Public Class Form1
         Try
             Process.Start("LocationNotifications")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -344,7 +343,7 @@ Partial Public Class Form1
         Try
             Process.Start("lpksetup")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -353,7 +352,7 @@ Partial Public Class Form1
         Try
             Process.Start("Magnify")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -362,7 +361,7 @@ Partial Public Class Form1
         Try
             Process.Start("mblctr")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -371,7 +370,7 @@ Partial Public Class Form1
         Try
             Process.Start("MdSched")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -380,7 +379,7 @@ Partial Public Class Form1
         Try
             Process.Start("migwiz")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -389,7 +388,7 @@ Partial Public Class Form1
         Try
             Process.Start("MRT")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -398,7 +397,7 @@ Partial Public Class Form1
         Try
             Process.Start("msconfig")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -407,7 +406,7 @@ Partial Public Class Form1
         Try
             Process.Start("msdt")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -416,7 +415,7 @@ Partial Public Class Form1
         Try
             Process.Start("msinfo32")
         Catch ex As Exception
-            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", 48)
+            MsgBox("Sorry, This Tool Is Not Avalaible On Your Operating System", MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
